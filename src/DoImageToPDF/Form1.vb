@@ -232,7 +232,7 @@ SkipReg:
     End Sub
 
     Private Sub btnSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetting.Click
-        Form1_Patch.ShowDialog()
+        Setting.ShowDialog()
     End Sub
 
     Private Sub FileGrid_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles FileGrid.CellMouseDown
@@ -317,7 +317,7 @@ SkipReg:
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
-        Form1_Patch.ShowDialog()
+        Setting.ShowDialog()
     End Sub
     Public Sub Adjust_dgColumnWidth(ByVal dg As DataGridView)
         Dim i As Integer
@@ -352,12 +352,12 @@ SkipReg:
                 ElseIf _pageSizeOption = "Custom Size" Then
                     ' Values are PDF points; a non-numeric field falls back to the A4 dimension.
                     w1 = PageSize.A4.Width
-                    If IsNumeric(Form1_Patch.txtWidth.Text) Then
-                        w1 = Form1_Patch.txtWidth.Text
+                    If IsNumeric(Setting.txtWidth.Text) Then
+                        w1 = Setting.txtWidth.Text
                     End If
                     h1 = PageSize.A4.Height
-                    If IsNumeric(Form1_Patch.txtHeight.Text) Then
-                        h1 = Form1_Patch.txtHeight.Text
+                    If IsNumeric(Setting.txtHeight.Text) Then
+                        h1 = Setting.txtHeight.Text
                     End If
                     Dim rec As iTextSharp.text.Rectangle = New iTextSharp.text.Rectangle(w1, h1)
                     ' Zero margins on custom and image-sized pages.
@@ -439,16 +439,16 @@ SkipReg:
                             Dim gdImage As iTextSharp.text.Image
                             If (ext = "tif") Or (ext = "iff") Then '（.tiff .iff）
                                 Try
-                                    gdImage = iTextSharp.text.Image.GetInstance(gdImg, Imaging.ImageFormat.Tiff)
+                                    gdImage = ImageToPdfConverter.GetInstance(gdImg, Imaging.ImageFormat.Tiff)
                                 Catch ex As Exception
-                                    gdImage = iTextSharp.text.Image.GetInstance(gdImg, Imaging.ImageFormat.Png)
+                                    gdImage = ImageToPdfConverter.GetInstance(gdImg, Imaging.ImageFormat.Png)
                                 End Try
                             ElseIf (ext = "jpg") Or (ext = "peg") Then
-                                gdImage = iTextSharp.text.Image.GetInstance(gdImg, Imaging.ImageFormat.Jpeg)
+                                gdImage = ImageToPdfConverter.GetInstance(gdImg, Imaging.ImageFormat.Jpeg)
                             ElseIf (ext = "bmp") Or (ext = "dib") Then
-                                gdImage = iTextSharp.text.Image.GetInstance(gdImg, Imaging.ImageFormat.Bmp)
+                                gdImage = ImageToPdfConverter.GetInstance(gdImg, Imaging.ImageFormat.Bmp)
                             Else
-                                gdImage = iTextSharp.text.Image.GetInstance(gdImg, Imaging.ImageFormat.Png)
+                                gdImage = ImageToPdfConverter.GetInstance(gdImg, Imaging.ImageFormat.Png)
                             End If
 
                             gdImage.ScalePercent(72.0F / gdImg.HorizontalResolution * 100)
@@ -593,7 +593,7 @@ SkipReg:
     Dim Filelist As String()
     Public Sub AddWaterMark_Password(ByVal Output As String)
         ' WaterMark
-        Dim WmText As String = Form1_Patch.txtWaterText.Text.Trim
+        Dim WmText As String = Setting.txtWaterText.Text.Trim
         ' Unregistered use always watermarks with this text, whatever AddWatermark says.
         If Rres <> "Registered" Then WmText = "Product Not Registered"
         If AddWatermark = "Yes" Or (Rres <> "Registered") Then
@@ -605,23 +605,23 @@ SkipReg:
             Dim fsize1 As Single = 0.0
             Dim opacity1 As Single = 0.0
             Dim fColor1 As BaseColor = Nothing
-            If IsNumeric(Form1_Patch.txtWFontSize.Text) Then
-                fsize1 = Form1_Patch.txtWFontSize.Text
+            If IsNumeric(Setting.txtWFontSize.Text) Then
+                fsize1 = Setting.txtWFontSize.Text
             End If
-            If IsNumeric(Form1_Patch.txtWFontOpacity.Text) Then
-                opacity1 = Form1_Patch.txtWFontOpacity.Text
+            If IsNumeric(Setting.txtWFontOpacity.Text) Then
+                opacity1 = Setting.txtWFontOpacity.Text
             End If
             Dim rotation1 As Single
-            If IsNumeric(Form1_Patch.txtWRotation.Text) Then
-                rotation1 = Form1_Patch.txtWRotation.Text
+            If IsNumeric(Setting.txtWRotation.Text) Then
+                rotation1 = Setting.txtWRotation.Text
             End If
-            If Not IsNothing(Form1_Patch.ddlWFontColor.Text) Then
-                If (Form1_Patch.ddlWFontColor.Text = "red") Then fColor1 = BaseColor.RED
-                If (Form1_Patch.ddlWFontColor.Text = "yellow") Then fColor1 = BaseColor.YELLOW
-                If (Form1_Patch.ddlWFontColor.Text = "blue") Then fColor1 = BaseColor.BLUE
-                If (Form1_Patch.ddlWFontColor.Text = "green") Then fColor1 = BaseColor.GREEN
-                If (Form1_Patch.ddlWFontColor.Text = "black") Then fColor1 = BaseColor.BLACK
-                If (Form1_Patch.ddlWFontColor.Text = "gray") Then fColor1 = BaseColor.GRAY
+            If Not IsNothing(Setting.ddlWFontColor.Text) Then
+                If (Setting.ddlWFontColor.Text = "red") Then fColor1 = BaseColor.RED
+                If (Setting.ddlWFontColor.Text = "yellow") Then fColor1 = BaseColor.YELLOW
+                If (Setting.ddlWFontColor.Text = "blue") Then fColor1 = BaseColor.BLUE
+                If (Setting.ddlWFontColor.Text = "green") Then fColor1 = BaseColor.GREEN
+                If (Setting.ddlWFontColor.Text = "black") Then fColor1 = BaseColor.BLACK
+                If (Setting.ddlWFontColor.Text = "gray") Then fColor1 = BaseColor.GRAY
             End If
             Dim bf As BaseFont = Nothing
             Try

@@ -1,7 +1,7 @@
 Imports System.Drawing.Text
 Namespace DoImageToPDF
 ''' <summary>
-''' Settings dialog. OK copies every choice into shared fields on MDIParent1 and renames the output
+''' Settings dialog. OK copies every choice into shared fields on Form1 and renames the output
 ''' column of its grid. Cancel changes nothing.
 ''' </summary>
 Public Class Setting
@@ -23,9 +23,9 @@ Public Class Setting
         WaterMark_Enabled()
         Password_Enabled()
 
-        ' The watermark group is editable only when MDIParent1.Rres equals this exact text. Any
+        ' The watermark group is editable only when Form1.Rres equals this exact text. Any
         ' other value, including an empty one, disables it.
-        If MDIParent1.Rres <> "只允许修改基本设置。" Then
+        If Form1.Rres <> "只允许修改基本设置。" Then
             GroupBox4.Enabled = False
         Else
             GroupBox4.Enabled = True
@@ -52,38 +52,38 @@ Public Class Setting
             Exit Sub
         End If
         If rdoSaveOld.Checked = True Then
-            MDIParent1.Set_SaveFolder = ""
+            Form1.Set_SaveFolder = ""
         ElseIf rdoSaveNew.Checked = True Then
-            MDIParent1.Set_SaveFolder = txtOutPut.Text & "\"
+            Form1.Set_SaveFolder = txtOutPut.Text & "\"
         End If
 
         If rdo1.Checked = True Then
-            MDIParent1.rdoSel = "1"
+            Form1._pageSizeOption = "1"
         ElseIf rdoA4H.Checked = True Then
-            MDIParent1.rdoSel = "A4H"
+            Form1._pageSizeOption = "A4H"
         ElseIf rdoA4Z.Checked = True Then
-            MDIParent1.rdoSel = "A4Z"
+            Form1._pageSizeOption = "A4Z"
         ElseIf rdoCustom.Checked = True Then
-            MDIParent1.rdoSel = "Custom"
+            Form1._pageSizeOption = "Custom"
         ElseIf rdoOld.Checked = True Then
-            MDIParent1.rdoSel = "Old"
+            Form1._pageSizeOption = "Old"
         End If
 
         If rdoNto1.Checked = True Then
-            MDIParent1.HowTO1 = "N to 1"
+            Form1._outputModeOption = "N to 1"
         End If
         If rdo1to1.Checked = True Then
-            MDIParent1.HowTO1 = "1 to 1"
+            Form1._outputModeOption = "1 to 1"
         End If
 
         If chkAddWater.Checked = True Then
-            MDIParent1.AddWatermark = "OK"
+            Form1.AddWatermark = "OK"
         Else
-            MDIParent1.AddWatermark = ""
+            Form1.AddWatermark = ""
         End If
 
         If chkAddPassword.Checked = True Then
-            MDIParent1.AddPassword = "OK"
+            Form1.AddPassword = "OK"
             ' The permission flags are OR-ed into one integer and passed on as its decimal text.
             ' 2052 is 2048 + 4, so when printing is allowed the degraded-printing bit 4 is already
             ' set. Example: printing and copy give 2052 Or 16 = 2068.
@@ -112,14 +112,14 @@ Public Class Setting
             If chkAllowDegradedPrinting.Checked = True Then
                 i = i Or 4
             End If
-            MDIParent1.iPass = CStr(i)
-            MDIParent1.OwnerPass = Me.txtOwnerPassword.Text
-            MDIParent1.UserPass = Me.txtUserPassword.Text
+            Form1.iPass = CStr(i)
+            Form1.OwnerPass = Me.txtOwnerPassword.Text
+            Form1.UserPass = Me.txtUserPassword.Text
         Else
-            MDIParent1.AddPassword = ""
+            Form1.AddPassword = ""
             ' iPass is left at its last value when no password is set.
-            MDIParent1.OwnerPass = Nothing
-            MDIParent1.UserPass = Nothing
+            Form1.OwnerPass = Nothing
+            Form1.UserPass = Nothing
         End If
 
         ' Runs after the shared fields are set. It reads the radio buttons again rather than those
@@ -133,38 +133,38 @@ Public Class Setting
     Private Sub FormStartCopy()
         ' With an empty grid no output names are written, but the settings above are already
         ' stored.
-        If MDIParent1.dgPDF.RowCount = 0 Then Exit Sub
+        If Form1.FileGrid.RowCount = 0 Then Exit Sub
         If rdoNto1.Checked Then
-            MDIParent1.HowTO1 = "N to 1"
+            Form1._outputModeOption = "N to 1"
             ' All rows get one name, built from row 0 only. The picture extension is kept.
             ' "C:\pics\a.jpg" gives "a.jpg", so the output is "<folder>\a.jpg.pdf". When the path
             ' has no "\", InStrRev returns 0 and the whole path is used.
-            Dim mystr As String = MDIParent1.dgPDF.Item(0, 0).Value
+            Dim mystr As String = Form1.FileGrid.Item(0, 0).Value
             Dim tmpStr As String = Mid(mystr, InStrRev(mystr, "\") + 1)
 
-            If MDIParent1.dgPDF.RowCount > 0 Then
-                For i As Integer = 0 To MDIParent1.dgPDF.RowCount - 1
+            If Form1.FileGrid.RowCount > 0 Then
+                For i As Integer = 0 To Form1.FileGrid.RowCount - 1
                     If rdoSaveOld.Checked Then
-                        MDIParent1.dgPDF.Item(2, i).Value = MDIParent1.dgPDF.Item(0, 0).Value & ".pdf"
+                        Form1.FileGrid.Item(2, i).Value = Form1.FileGrid.Item(0, 0).Value & ".pdf"
                     Else
-                        MDIParent1.dgPDF.Item(2, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
+                        Form1.FileGrid.Item(2, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
                     End If
 
                 Next
             End If
         End If
         If rdo1to1.Checked Then
-            MDIParent1.HowTO1 = "1 to 1"
-            If MDIParent1.dgPDF.RowCount > 0 Then
-                For i As Integer = 0 To MDIParent1.dgPDF.RowCount - 1
+            Form1._outputModeOption = "1 to 1"
+            If Form1.FileGrid.RowCount > 0 Then
+                For i As Integer = 0 To Form1.FileGrid.RowCount - 1
                     If rdoSaveOld.Checked Then
                         ' This builds on the value already in column 2, not on the picture path in
                         ' column 0.
-                        MDIParent1.dgPDF.Item(2, i).Value = MDIParent1.dgPDF.Item(2, i).Value & ".pdf"
+                        Form1.FileGrid.Item(2, i).Value = Form1.FileGrid.Item(2, i).Value & ".pdf"
                     Else
-                        Dim mystr As String = MDIParent1.dgPDF.Item(0, i).Value
+                        Dim mystr As String = Form1.FileGrid.Item(0, i).Value
                         Dim tmpStr As String = Mid(mystr, InStrRev(mystr, "\") + 1)
-                        MDIParent1.dgPDF.Item(2, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
+                        Form1.FileGrid.Item(2, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
                     End If
 
                 Next
