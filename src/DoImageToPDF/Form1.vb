@@ -136,7 +136,7 @@ SkipReg:
             If Set_SaveFolder = "" Then
                 J10 = FileName & ".pdf"
             Else
-                J10 = Set_SaveFolder & Mid(FileName, InStrRev(FileName, "\") + 1) & ".pdf"
+                J10 = Set_SaveFolder & Mid(FileName, InStrRev(FileName, IO.Path.DirectorySeparatorChar) + 1) & ".pdf"
             End If
         Else
             If _outputModeOption = "Single" Then
@@ -147,7 +147,7 @@ SkipReg:
                 If Set_SaveFolder = "" Then
                     J10 = FileName & ".pdf"
                 Else
-                    J10 = Set_SaveFolder & Mid(FileName, InStrRev(FileName, "\") + 1) & ".pdf"
+                    J10 = Set_SaveFolder & Mid(FileName, InStrRev(FileName, IO.Path.DirectorySeparatorChar) + 1) & ".pdf"
                 End If
             End If
         End If
@@ -224,7 +224,7 @@ SkipReg:
         Try
             Dim path As String = System.Windows.Forms.Application.StartupPath
             Dim HelpPath As String
-            HelpPath = path & "\Help\index.htm"
+            HelpPath = System.IO.Path.Combine(path, "Help", "index.htm")
             System.Diagnostics.Process.Start(HelpPath)
         Catch ex As Exception
 
@@ -371,6 +371,8 @@ SkipReg:
                     Dim rec As iTextSharp.text.Rectangle = New iTextSharp.text.Rectangle(w1, h1)
                     document = New Document(rec, 0, 0, 0, 0)
                 Else
+                    w1 = PageSize.A4.Width
+                    h1 = PageSize.A4.Height
                     document = New Document(PageSize.A4)
                 End If
 
@@ -406,6 +408,9 @@ SkipReg:
                                 ' come before NewPage.
                                 Dim rec As iTextSharp.text.Rectangle = New iTextSharp.text.Rectangle(picW, picH)
                                 document.SetPageSize(rec)
+                                ' The picture is then scaled into its own page below.
+                                w1 = picW
+                                h1 = picH
                             End If
                             document.NewPage() ' GIF每帧都是新的一页
 
@@ -414,9 +419,6 @@ SkipReg:
                             If _pageSizeOption = "Fit to A4" Then
                                 pageWidth1 = iTextSharp.text.PageSize.A4.Height
                                 pageHeight1 = iTextSharp.text.PageSize.A4.Width
-                            ElseIf _pageSizeOption = "Custom Size" Then
-                                pageWidth1 = iTextSharp.text.PageSize.A4.Width
-                                pageHeight1 = iTextSharp.text.PageSize.A4.Height
                             Else
                                 pageWidth1 = w1
                                 pageHeight1 = h1
@@ -609,19 +611,19 @@ SkipReg:
                 fsize1 = Setting.txtWFontSize.Text
             End If
             If IsNumeric(Setting.txtWFontOpacity.Text) Then
-                opacity1 = Setting.txtWFontOpacity.Text
+                opacity1 = Setting.txtWFontOpacity.Text / 100
             End If
             Dim rotation1 As Single
             If IsNumeric(Setting.txtWRotation.Text) Then
                 rotation1 = Setting.txtWRotation.Text
             End If
             If Not IsNothing(Setting.ddlWFontColor.Text) Then
-                If (Setting.ddlWFontColor.Text = "red") Then fColor1 = BaseColor.RED
-                If (Setting.ddlWFontColor.Text = "yellow") Then fColor1 = BaseColor.YELLOW
-                If (Setting.ddlWFontColor.Text = "blue") Then fColor1 = BaseColor.BLUE
-                If (Setting.ddlWFontColor.Text = "green") Then fColor1 = BaseColor.GREEN
-                If (Setting.ddlWFontColor.Text = "black") Then fColor1 = BaseColor.BLACK
-                If (Setting.ddlWFontColor.Text = "gray") Then fColor1 = BaseColor.GRAY
+                If (Setting.ddlWFontColor.Text = "红") Then fColor1 = BaseColor.RED
+                If (Setting.ddlWFontColor.Text = "黄") Then fColor1 = BaseColor.YELLOW
+                If (Setting.ddlWFontColor.Text = "蓝") Then fColor1 = BaseColor.BLUE
+                If (Setting.ddlWFontColor.Text = "绿") Then fColor1 = BaseColor.GREEN
+                If (Setting.ddlWFontColor.Text = "黑") Then fColor1 = BaseColor.BLACK
+                If (Setting.ddlWFontColor.Text = "白") Then fColor1 = BaseColor.WHITE
             End If
             Dim bf As BaseFont = Nothing
             Try

@@ -58,32 +58,32 @@ Public Class Setting
         End If
 
         If rdo1.Checked = True Then
-            Form1._pageSizeOption = "1"
+            Form1._pageSizeOption = "Same as each pic"
         ElseIf rdoA4H.Checked = True Then
-            Form1._pageSizeOption = "A4H"
+            Form1._pageSizeOption = "Fit to A4"
         ElseIf rdoA4Z.Checked = True Then
             Form1._pageSizeOption = "A4Z"
         ElseIf rdoCustom.Checked = True Then
-            Form1._pageSizeOption = "Custom"
+            Form1._pageSizeOption = "Custom Size"
         ElseIf rdoOld.Checked = True Then
-            Form1._pageSizeOption = "Old"
+            Form1._pageSizeOption = "AutoSize"
         End If
 
         If rdoNto1.Checked = True Then
-            Form1._outputModeOption = "N to 1"
+            Form1._outputModeOption = "Single"
         End If
         If rdo1to1.Checked = True Then
-            Form1._outputModeOption = "1 to 1"
+            Form1._outputModeOption = "Batch"
         End If
 
         If chkAddWater.Checked = True Then
-            Form1.AddWatermark = "OK"
+            Form1.AddWatermark = "Yes"
         Else
             Form1.AddWatermark = ""
         End If
 
         If chkAddPassword.Checked = True Then
-            Form1.AddPassword = "OK"
+            Form1.AddPassword = "Yes"
             ' The permission flags are OR-ed into one integer and passed on as its decimal text.
             ' 2052 is 2048 + 4, so when printing is allowed the degraded-printing bit 4 is already
             ' set. Example: printing and copy give 2052 Or 16 = 2068.
@@ -135,36 +135,34 @@ Public Class Setting
         ' stored.
         If Form1.FileGrid.RowCount = 0 Then Exit Sub
         If rdoNto1.Checked Then
-            Form1._outputModeOption = "N to 1"
+            Form1._outputModeOption = "Single"
             ' All rows get one name, built from row 0 only. The picture extension is kept.
             ' "C:\pics\a.jpg" gives "a.jpg", so the output is "<folder>\a.jpg.pdf". When the path
-            ' has no "\", InStrRev returns 0 and the whole path is used.
+            ' has no separator, InStrRev returns 0 and the whole path is used.
             Dim mystr As String = Form1.FileGrid.Item(0, 0).Value
-            Dim tmpStr As String = Mid(mystr, InStrRev(mystr, "\") + 1)
+            Dim tmpStr As String = Mid(mystr, InStrRev(mystr, IO.Path.DirectorySeparatorChar) + 1)
 
             If Form1.FileGrid.RowCount > 0 Then
                 For i As Integer = 0 To Form1.FileGrid.RowCount - 1
                     If rdoSaveOld.Checked Then
-                        Form1.FileGrid.Item(2, i).Value = Form1.FileGrid.Item(0, 0).Value & ".pdf"
+                        Form1.FileGrid.Item(1, i).Value = Form1.FileGrid.Item(0, 0).Value & ".pdf"
                     Else
-                        Form1.FileGrid.Item(2, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
+                        Form1.FileGrid.Item(1, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
                     End If
 
                 Next
             End If
         End If
         If rdo1to1.Checked Then
-            Form1._outputModeOption = "1 to 1"
+            Form1._outputModeOption = "Batch"
             If Form1.FileGrid.RowCount > 0 Then
                 For i As Integer = 0 To Form1.FileGrid.RowCount - 1
                     If rdoSaveOld.Checked Then
-                        ' This builds on the value already in column 2, not on the picture path in
-                        ' column 0.
-                        Form1.FileGrid.Item(2, i).Value = Form1.FileGrid.Item(2, i).Value & ".pdf"
+                        Form1.FileGrid.Item(1, i).Value = Form1.FileGrid.Item(0, i).Value & ".pdf"
                     Else
                         Dim mystr As String = Form1.FileGrid.Item(0, i).Value
-                        Dim tmpStr As String = Mid(mystr, InStrRev(mystr, "\") + 1)
-                        Form1.FileGrid.Item(2, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
+                        Dim tmpStr As String = Mid(mystr, InStrRev(mystr, IO.Path.DirectorySeparatorChar) + 1)
+                        Form1.FileGrid.Item(1, i).Value = txtOutPut.Text & "\" & tmpStr & ".pdf"
                     End If
 
                 Next
