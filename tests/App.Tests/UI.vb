@@ -117,6 +117,20 @@ Public Module UI
         Return dialog.GetType().GetField("owner", Hidden).GetValue(dialog)
     End Function
 
+    ''' <summary>Opens the settings dialog from the Setting button, changes it and clicks OK.</summary>
+    Public Function Settings(ByVal change As Action(Of Setting)) As List(Of String)
+        Return Answer(Sub() Click("btnSetting"), Sub(dialog)
+                                                     change(CType(dialog, Setting))
+                                                     CType(dialog, Setting).btnOk.PerformClick()
+                                                 End Sub)
+    End Function
+
+    ''' <summary>Drops files on a control, through its own DragDrop event.</summary>
+    Public Sub Drop(ByVal target As Control, ByVal ParamArray files As String())
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
+        GetType(Control).GetMethod("OnDragDrop", Hidden).Invoke(target, New Object() {e})
+    End Sub
+
     ''' <summary>Clicks a control of Form1's by name, the way a user does.</summary>
     Public Sub Click(ByVal name As String)
         CType(Main().Controls(name), Button).PerformClick()
@@ -125,6 +139,41 @@ Public Module UI
     ''' <summary>Column c of every row of the list.</summary>
     Public Function Column(ByVal c As Integer) As String()
         Return Main().FileGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(c).Value)).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Runs act and returns what it handed to Process.Start, as the recorders saw it. Mono 6.8 here never
+    ''' passes a document or an address on to the desktop's opener; it runs an executable of that
+    ''' name instead (an address is looked up on PATH), so each target gets a recorder there.
+    ''' </summary>
+    Public Function Opened(ByVal act As Action, ByVal ParamArray targets As String()) As String()
+        Dim log As String = Path.Combine(Temp, "opened.txt")
+        Dim made As New List(Of String)
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Temp) Then
+            Environment.SetEnvironmentVariable("PATH", Temp & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        For Each target As String In targets
+            Dim recorder As String = If(target.Contains("://"), Path.Combine(Temp, target.Replace("://", ":/")), target)
+            If Not Directory.Exists(Path.GetDirectoryName(recorder)) Then made.Add(Directory.CreateDirectory(Path.GetDirectoryName(recorder)).FullName)
+            File.WriteAllText(recorder, "#!/bin/sh" & vbLf & "echo ""$0"" >> '" & log & "'" & vbLf)
+            Process.Start("chmod", "+x '" & recorder & "'").WaitForExit()
+            If Not target.Contains("://") Then made.Add(recorder)
+        Next
+        File.Delete(log)
+        Try
+            Answer(act)
+            Dim waited As Integer = 0
+            While Not File.Exists(log) AndAlso waited < 10000
+                Threading.Thread.Sleep(100)
+                waited += 100
+            End While
+            Threading.Thread.Sleep(200)
+            Return If(File.Exists(log), File.ReadAllLines(log), New String() {}).Select(Function(run) If(run.StartsWith(Temp & "/http"), run.Substring(Temp.Length + 1), run)).ToArray()
+        Finally
+            For Each m As String In made.AsEnumerable().Reverse()
+                If File.Exists(m) Then File.Delete(m) Else Directory.Delete(m, True)
+            Next
+        End Try
     End Function
 
     ''' <summary>Makes a one-colour picture in a new folder; the extension picks the format.</summary>
