@@ -400,7 +400,7 @@ SkipReg:
                         ' Multi-frame TIFF and GIF files give one page per frame; other files
                         ' report a single frame.
                         For FrameIndex1 As Integer = 0 To FrameCount - 1   '依次处理GIF图片
-                            gdImg.SelectActiveFrame(Imaging.FrameDimension.Page, FrameIndex1)
+                            gdImg.SelectActiveFrame(New FrameDimension(gdImg.FrameDimensionsList(0)), FrameIndex1)
                             Dim picW As Single = gdImg.Width
                             Dim picH As Single = gdImg.Height
                             If _pageSizeOption = "Same as each pic" Then
@@ -485,11 +485,11 @@ SkipReg:
     End Sub
     '获得TIFF等文件的PAGE COUNT
     Private Function GetFrameCount(ByVal gdImg As Bitmap) As Integer
-        ' Falls back to 1 when the image has no page dimension and GetFrameCount throws.
+        ' Counts the frames on the picture's own dimension: a TIFF's pages, a GIF's time frames.
         Dim FrameCount As Integer = 1
         Try
             ' Gets the number of pages from image 
-            FrameCount = gdImg.GetFrameCount(FrameDimension.Page)
+            FrameCount = gdImg.GetFrameCount(New FrameDimension(gdImg.FrameDimensionsList(0)))
         Catch ex As Exception
         End Try
         Return FrameCount

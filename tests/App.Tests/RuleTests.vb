@@ -86,7 +86,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub Convert_MultiPageTiffGivesAPageForEachFrame()
+    Public Sub Convert_MultiPageTiffAndAnimatedGifGiveAPageForEachFrame()
         OnUI(Sub()
                  Start(0)
                  Dim tiff As String = Path.Combine(Temp, "three.tif")
@@ -108,9 +108,31 @@ Public Class RuleTests
                          w.Write(Enumerable.Repeat(CByte(frame * 100), 3600).ToArray())
                      Next
                  End Using
-                 Drop(Main(), tiff)
+                 Dim gif As String = Path.Combine(Temp, "two.gif")
+                 Using w As New BinaryWriter(File.Create(gif))
+                     ' An animated GIF (its loop block puts the frames on the time dimension) of two 4 x 2
+                     ' frames, black then white: each frame's 3-bit LZW codes are clear, pixel, pixel four
+                     ' times, then end.
+                     w.Write(Text.Encoding.ASCII.GetBytes("GIF89a"))
+                     w.Write(New Byte() {4, 0, 2, 0, &H80, 0, 0, 0, 0, 0, 255, 255, 255, &H21, &HFF, 11})
+                     w.Write(Text.Encoding.ASCII.GetBytes("NETSCAPE2.0"))
+                     w.Write(New Byte() {3, 1, 0, 0, 0})
+                     For Each code As Integer In {0, 1}
+                         Dim bits As Long = 0
+                         For i As Integer = 0 To 11
+                             bits = bits Or (CLng(If(i Mod 3 = 0, 4, code)) << (3 * i))
+                         Next
+                         bits = bits Or (5L << 36)
+                         w.Write(New Byte() {&H2C, 0, 0, 0, 0, 4, 0, 2, 0, 0, 2, 5})
+                         w.Write(BitConverter.GetBytes(bits), 0, 5)
+                         w.Write(CByte(0))
+                     Next
+                     w.Write(CByte(&H3B))
+                 End Using
+                 Drop(Main(), tiff, gif)
                  Assert.Equal({"The conversion is finished."}, Answer(Sub() Click("btnMakePDF")))
                  Assert.Equal(3, New PdfReader(tiff & ".pdf").NumberOfPages)
+                 Assert.Equal(2, New PdfReader(gif & ".pdf").NumberOfPages)
              End Sub)
     End Sub
 
