@@ -390,7 +390,7 @@ SkipReg:
                 ' Adding Image using PdfContentByte object 
                 For Each fileOne As String In myFiles
 
-                    Dim ext As String = Mid(fileOne, fileOne.Length - 4).ToLower()
+                    Dim ext As String = Mid(fileOne, fileOne.Length - 2).ToLower()
 
 
                     Dim gdImg As System.Drawing.Bitmap = New System.Drawing.Bitmap(fileOne)

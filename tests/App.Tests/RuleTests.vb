@@ -91,13 +91,14 @@ Public Class RuleTests
                  Start(0)
                  Dim tiff As String = Path.Combine(Temp, "three.tif")
                  Using w As New BinaryWriter(File.Create(tiff))
-                     ' A little-endian TIFF of three 8-bit RGB 40 x 30 pages: each IFD, its bits per sample, its pixels.
+                     ' A little-endian TIFF of three 8-bit RGB 40 x 30 pages: each IFD, its bits per sample, its
+                     ' white point (a tag that libgdiplus fails to copy), its pixels.
                      w.Write(New Byte() {&H49, &H49, 42, 0, 8, 0, 0, 0})
                      For frame As Integer = 0 To 2
-                         Dim bits As Integer = CInt(w.BaseStream.Position) + 2 + 9 * 12 + 4
-                         Dim pixels As Integer = bits + 6
-                         w.Write(CShort(9))
-                         For Each entry As Integer() In {({256, 4, 1, 40}), ({257, 4, 1, 30}), ({258, 3, 3, bits}), ({259, 3, 1, 1}), ({262, 3, 1, 2}), ({273, 4, 1, pixels}), ({277, 3, 1, 3}), ({278, 4, 1, 30}), ({279, 4, 1, 3600})}
+                         Dim bits As Integer = CInt(w.BaseStream.Position) + 2 + 10 * 12 + 4
+                         Dim pixels As Integer = bits + 22
+                         w.Write(CShort(10))
+                         For Each entry As Integer() In {({256, 4, 1, 40}), ({257, 4, 1, 30}), ({258, 3, 3, bits}), ({259, 3, 1, 1}), ({262, 3, 1, 2}), ({273, 4, 1, pixels}), ({277, 3, 1, 3}), ({278, 4, 1, 30}), ({279, 4, 1, 3600}), ({318, 5, 2, bits + 6})}
                              w.Write(CShort(entry(0)))
                              w.Write(CShort(entry(1)))
                              w.Write(entry(2))
@@ -105,6 +106,7 @@ Public Class RuleTests
                          Next
                          w.Write(If(frame < 2, pixels + 3600, 0))
                          w.Write(New Short() {8, 8, 8}.SelectMany(Function(b) BitConverter.GetBytes(b)).ToArray())
+                         w.Write(New Integer() {313, 1000, 329, 1000}.SelectMany(Function(b) BitConverter.GetBytes(b)).ToArray())
                          w.Write(Enumerable.Repeat(CByte(frame * 100), 3600).ToArray())
                      Next
                  End Using
@@ -131,7 +133,13 @@ Public Class RuleTests
                  End Using
                  Drop(Main(), tiff, gif)
                  Assert.Equal({"The conversion is finished."}, Answer(Sub() Click("btnMakePDF")))
-                 Assert.Equal(3, New PdfReader(tiff & ".pdf").NumberOfPages)
+                 Dim reader As New PdfReader(tiff & ".pdf")
+                 Assert.Equal(3, reader.NumberOfPages)
+                 ' Each page shows its own frame: its first pixel is that frame's grey.
+                 Assert.Equal({0, 100, 200}, Enumerable.Range(1, 3).Select(Function(page)
+                                                                            Dim pictures As PdfDictionary = reader.GetPageN(page).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Xobject)
+                                                                            Return CInt(PdfReader.GetStreamBytes(CType(PdfReader.GetPdfObject(pictures.Get(pictures.Keys.Cast(Of PdfName)().First())), PRStream))(0))
+                                                                        End Function))
                  Assert.Equal(2, New PdfReader(gif & ".pdf").NumberOfPages)
              End Sub)
     End Sub
