@@ -293,8 +293,8 @@ SkipReg:
     Private Sub RemoveFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveFileToolStripMenuItem.Click
         If (Not IsNothing(FileGrid.CurrentCell)) Then
             Dim cr As Integer = FileGrid.CurrentCell.RowIndex
-            ' Assumes the grid row index is the same as the FileTable row index.
-            FileTable.Rows.RemoveAt(cr)
+            ' The grid shows FileTable's default view, so a sorted grid's row is found through it.
+            FileTable.Rows.Remove(FileTable.DefaultView(cr).Row)
             FileGrid.DataSource = FileTable
         End If
     End Sub
