@@ -180,7 +180,7 @@ SkipReg:
             Dim F1 As System.IO.FileInfo
             For Each F1 In d4.GetFiles("*.*")
                 Dim F9 As String = F1.Extension.ToLower()
-                If InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg", F9) > 0 Then
+                If InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & F9 & "*") > 0 Then
                     CNowFileName = F1.FullName
                     Now_Start(CNowFileName, j0)
                     j0 = j0 + 1
@@ -505,7 +505,7 @@ SkipReg:
         For Each drgItem In drgdstFiles
             Dim objFI As New FileInfo(drgItem)
 
-            If (Not IsNothing(objFI)) AndAlso (InStr("*.jpg*.gif*.tif*.bmp*.png*.jpg", objFI.Extension.ToLower()) > 0) Then
+            If (Not IsNothing(objFI)) AndAlso (InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & objFI.Extension.ToLower() & "*") > 0) Then
                 CNowFileName = objFI.FullName
                 Now_Start(CNowFileName, j0)
                 j0 = j0 + 1
@@ -535,7 +535,7 @@ SkipReg:
         For Each drgItem In drgdstFiles
             Dim objFI As New FileInfo(drgItem)
 
-            If (Not IsNothing(objFI)) AndAlso (InStr("*.jpg*.gif*.tif*.bmp*.png*.jpg", objFI.Extension.ToLower()) > 0) Then
+            If (Not IsNothing(objFI)) AndAlso (InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & objFI.Extension.ToLower() & "*") > 0) Then
                 CNowFileName = objFI.FullName
                 Now_Start(CNowFileName, j0)
                 j0 = j0 + 1
