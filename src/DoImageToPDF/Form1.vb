@@ -335,7 +335,7 @@ SkipReg:
     End Sub
     ''' <summary>
     ''' Writes all images in myFiles into one PDF at filenameOutput, one page per image frame.
-    ''' Errors are shown in a box and do not reach the caller.
+    ''' Errors are shown in a box and then passed on to the caller.
     ''' </summary>
     Private Sub CreatePDFDocument_DoA4(ByVal myFiles As String(), ByVal filenameOutput As String)
         Dim w1 As Single
@@ -481,6 +481,7 @@ SkipReg:
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "PDF文件创建过程遇到错误")
+            Throw
         End Try
     End Sub
     '获得TIFF等文件的PAGE COUNT
@@ -662,6 +663,7 @@ SkipReg:
             stamper.Close()
             reader.Close()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     ''' <summary>
