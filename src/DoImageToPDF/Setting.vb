@@ -41,6 +41,7 @@ Public Class Setting
             Me.ddlFont.Items.Add(fy.Name)
             Dim s As String = fy.ToString
         Next fy
+        ifc.Dispose()
 
     End Sub
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
