@@ -9,9 +9,9 @@ End Function
 ''' Returns zero on failure. Loads are reference counted, so each nonzero handle should go to
 ''' FreeLibrary exactly once.
 ''' </summary>
-<System.Runtime.InteropServices.DllImportAttribute("kernel32.DLL", EntryPoint:="LoadLibrary", CharSet:=System.Runtime.InteropServices.CharSet.Auto)>Public Shared Function LoadLibrary(ByVal Name As String) As Integer
+<System.Runtime.InteropServices.DllImportAttribute("kernel32.DLL", EntryPoint:="LoadLibrary", CharSet:=System.Runtime.InteropServices.CharSet.Auto)>Public Shared Function LoadLibrary(ByVal Name As String) As System.IntPtr
 End Function
-<System.Runtime.InteropServices.DllImportAttribute("kernel32.DLL", EntryPoint:="FreeLibrary", CharSet:=System.Runtime.InteropServices.CharSet.Auto)>Public Shared Function FreeLibrary(ByVal hModule As Integer) As Boolean
+<System.Runtime.InteropServices.DllImportAttribute("kernel32.DLL", EntryPoint:="FreeLibrary", CharSet:=System.Runtime.InteropServices.CharSet.Auto)>Public Shared Function FreeLibrary(ByVal hModule As System.IntPtr) As Boolean
 End Function
 ''' <summary>
 ''' Returns a pseudo-handle that means "this thread" only on the calling thread and needs no
