@@ -147,8 +147,7 @@ Public Class JobTests
                      Assert.Contains("(Product Not Registered)", Text.Encoding.ASCII.GetString(reader.GetPageContent(page)))
                  Next
                  ' The JPEG keeps its own encoding rather than being turned into PNG.
-                 Dim pictures As PdfDictionary = reader.GetPageN(2).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Xobject)
-                 Assert.Equal(PdfName.Dctdecode, CType(PdfReader.GetPdfObject(pictures.Get(pictures.Keys.Cast(Of PdfName)().First())), PdfStream).Get(PdfName.Filter))
+                 Assert.Equal(PdfName.Dctdecode, PageImage(reader, 2).Get(PdfName.Filter))
                  ' The dialog's opacity 50 (of 100) stamps a half-transparent watermark.
                  Dim states As PdfDictionary = reader.GetPageN(1).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Extgstate)
                  Assert.Equal(0.5F, states.GetAsDict(states.Keys.Cast(Of PdfName)().First()).GetAsNumber(New PdfName("ca")).FloatValue)

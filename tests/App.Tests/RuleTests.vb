@@ -136,10 +136,7 @@ Public Class RuleTests
                  Dim reader As New PdfReader(tiff & ".pdf")
                  Assert.Equal(3, reader.NumberOfPages)
                  ' Each page shows its own frame: its first pixel is that frame's grey.
-                 Assert.Equal({0, 100, 200}, Enumerable.Range(1, 3).Select(Function(page)
-                                                                            Dim pictures As PdfDictionary = reader.GetPageN(page).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Xobject)
-                                                                            Return CInt(PdfReader.GetStreamBytes(CType(PdfReader.GetPdfObject(pictures.Get(pictures.Keys.Cast(Of PdfName)().First())), PRStream))(0))
-                                                                        End Function))
+                 Assert.Equal({0, 100, 200}, Enumerable.Range(1, 3).Select(Function(page) CInt(PdfReader.GetStreamBytes(PageImage(reader, page))(0))))
                  Assert.Equal(2, New PdfReader(gif & ".pdf").NumberOfPages)
              End Sub)
     End Sub

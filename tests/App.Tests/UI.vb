@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports DoImageToPDF
+Imports iTextSharp.text.pdf
 
 ''' <summary>
 ''' Runs the program's forms on one UI thread, starts Form1's default instance as the program
@@ -174,6 +175,12 @@ Public Module UI
                 If File.Exists(m) Then File.Delete(m) Else Directory.Delete(m, True)
             Next
         End Try
+    End Function
+
+    ''' <summary>The picture drawn on a page of a PDF: the first image that its resources name.</summary>
+    Public Function PageImage(ByVal reader As PdfReader, ByVal page As Integer) As PRStream
+        Dim pictures As PdfDictionary = reader.GetPageN(page).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Xobject)
+        Return CType(PdfReader.GetPdfObject(pictures.Get(pictures.Keys.Cast(Of PdfName)().First())), PRStream)
     End Function
 
     ''' <summary>Makes a one-colour picture in a new folder; the extension picks the format.</summary>
