@@ -1,4 +1,5 @@
 Imports System.Drawing.Text
+Imports iTextSharp.text.pdf
 Namespace DoImageToPDF
 ''' <summary>
 ''' Settings dialog. OK copies every choice into shared fields on Form1 and renames the output
@@ -86,32 +87,32 @@ Public Class Setting
         If chkAddPassword.Checked = True Then
             Form1.AddPassword = "Yes"
             ' The permission flags are OR-ed into one integer and passed on as its decimal text.
-            ' 2052 is 2048 + 4, so when printing is allowed the degraded-printing bit 4 is already
-            ' set. Example: printing and copy give 2052 Or 16 = 2068.
+            ' ALLOW_PRINTING already holds the ALLOW_DEGRADED_PRINTING bit. Example: printing and
+            ' copy give 2052 Or 16 = 2068.
             Dim i As Integer = 0
             If chkAllowPrinting.Checked = True Then
-                i = 2052
+                i = PdfWriter.ALLOW_PRINTING
             End If
             If chkAllowCopy.Checked = True Then
-                i = i Or 16
+                i = i Or PdfWriter.ALLOW_COPY
             End If
             If chkAllowModifyContents.Checked = True Then
-                i = i Or 8
+                i = i Or PdfWriter.ALLOW_MODIFY_CONTENTS
             End If
             If chkAllowModifyAnnotations.Checked = True Then
-                i = i Or 32
+                i = i Or PdfWriter.ALLOW_MODIFY_ANNOTATIONS
             End If
             If chkAllowFillIn.Checked = True Then
-                i = i Or 256
+                i = i Or PdfWriter.ALLOW_FILL_IN
             End If
             If chkAllowScreenReaders.Checked = True Then
-                i = i Or 512
+                i = i Or PdfWriter.ALLOW_SCREENREADERS
             End If
             If chkAllowAssembly.Checked = True Then
-                i = i Or 1024
+                i = i Or PdfWriter.ALLOW_ASSEMBLY
             End If
             If chkAllowDegradedPrinting.Checked = True Then
-                i = i Or 4
+                i = i Or PdfWriter.ALLOW_DEGRADED_PRINTING
             End If
             Form1.iPass = CStr(i)
             Form1.OwnerPass = Me.txtOwnerPassword.Text
