@@ -469,7 +469,7 @@ SkipReg:
                         ' Disposed after each file so the source file is released before the next
                         ' one opens.
                         If Not gdImg Is Nothing Then
-                            DirectCast(gdImg, IDisposable).Dispose()
+                            gdImg.Dispose()
                         End If
                     End Try
 

@@ -40,7 +40,6 @@ Public Class Setting
         Dim mems() As FontFamily = ifc.Families
         For Each fy As FontFamily In mems
             Me.ddlFont.Items.Add(fy.Name)
-            Dim s As String = fy.ToString
         Next fy
         ifc.Dispose()
 
