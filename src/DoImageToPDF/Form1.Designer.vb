@@ -27,7 +27,7 @@ Partial Class Form1
         Me.AddFoldreToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.PreviewSourceFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.BrToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PreviewTargetFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.RemoveFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RemoveAllFilesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -63,7 +63,7 @@ Partial Class Form1
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem_End, Me.AddFoldreToolStripMenuItem, Me.ToolStripSeparator3, Me.PreviewSourceFileToolStripMenuItem, Me.BrToolStripMenuItem, Me.ToolStripSeparator4, Me.RemoveFileToolStripMenuItem, Me.RemoveAllFilesToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem_End, Me.AddFoldreToolStripMenuItem, Me.ToolStripSeparator3, Me.PreviewSourceFileToolStripMenuItem, Me.PreviewTargetFileToolStripMenuItem, Me.ToolStripSeparator4, Me.RemoveFileToolStripMenuItem, Me.RemoveAllFilesToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(143, 148)
         '
@@ -90,11 +90,11 @@ Partial Class Form1
         Me.PreviewSourceFileToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.PreviewSourceFileToolStripMenuItem.Text = "Preview &Source"
         '
-        'BrToolStripMenuItem
+        'PreviewTargetFileToolStripMenuItem
         '
-        Me.BrToolStripMenuItem.Name = "BrToolStripMenuItem"
-        Me.BrToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
-        Me.BrToolStripMenuItem.Text = "Preview Targe&t"
+        Me.PreviewTargetFileToolStripMenuItem.Name = "PreviewTargetFileToolStripMenuItem"
+        Me.PreviewTargetFileToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
+        Me.PreviewTargetFileToolStripMenuItem.Text = "Preview Targe&t"
         '
         'ToolStripSeparator4
         '
@@ -321,7 +321,7 @@ Partial Class Form1
     Friend WithEvents AddFoldreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PreviewSourceFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BrToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreviewTargetFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RemoveFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RemoveAllFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -276,7 +276,7 @@ SkipReg:
         End Try
     End Sub
 
-    Private Sub BrToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrToolStripMenuItem.Click
+    Private Sub PreviewTargetFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewTargetFileToolStripMenuItem.Click
         Try
             If (Not IsNothing(FileGrid.CurrentRow)) Then
                 Dim ci As Integer = FileGrid.CurrentRow.Index

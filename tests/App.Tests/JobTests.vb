@@ -100,7 +100,7 @@ Public Class JobTests
                  Dim a As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Temp, "preview")).FullName, "a.png")
                  Drop(Main(), a)
                  Assert.Equal({a}, Opened(Sub() Main().PreviewSourceFileToolStripMenuItem.PerformClick(), a))
-                 Assert.Equal({a & ".pdf"}, Opened(Sub() Main().BrToolStripMenuItem.PerformClick(), a & ".pdf"))
+                 Assert.Equal({a & ".pdf"}, Opened(Sub() Main().PreviewTargetFileToolStripMenuItem.PerformClick(), a & ".pdf"))
              End Sub)
     End Sub
 
