@@ -27,7 +27,7 @@ Public Class Form1
     ''' </summary>
     Public Set_SaveFolder As String = ""
     Dim CNowFileName As String
-    Dim j0 As Integer
+    Dim newRowIndex As Integer
     Dim ZLastFolder As String
     ''' <summary>
     ''' Compared as exact strings: "Fit to A4", "Custom Size", "AutoSize", "Same as each pic";
@@ -131,28 +131,28 @@ SkipReg:
     ''' it gives "C:\pics\a.jpg.pdf".
     ''' </summary>
     Sub Now_Start(ByVal FileName As String, ByVal j As Integer)
-        Dim J10 As String
+        Dim targetFile As String
         If j = 0 Then
             If Set_SaveFolder = "" Then
-                J10 = FileName & ".pdf"
+                targetFile = FileName & ".pdf"
             Else
-                J10 = Set_SaveFolder & Mid(FileName, InStrRev(FileName, IO.Path.DirectorySeparatorChar) + 1) & ".pdf"
+                targetFile = Set_SaveFolder & Mid(FileName, InStrRev(FileName, IO.Path.DirectorySeparatorChar) + 1) & ".pdf"
             End If
         Else
             If _outputModeOption = "Single" Then
                 ' In Single mode every row after the first copies row 0's target, so all rows name
                 ' the same output file.
-                J10 = FileGrid.Rows(0).Cells(1).Value
+                targetFile = FileGrid.Rows(0).Cells(1).Value
             Else
                 If Set_SaveFolder = "" Then
-                    J10 = FileName & ".pdf"
+                    targetFile = FileName & ".pdf"
                 Else
-                    J10 = Set_SaveFolder & Mid(FileName, InStrRev(FileName, IO.Path.DirectorySeparatorChar) + 1) & ".pdf"
+                    targetFile = Set_SaveFolder & Mid(FileName, InStrRev(FileName, IO.Path.DirectorySeparatorChar) + 1) & ".pdf"
                 End If
             End If
         End If
 
-        FileTable.Rows.Add(New Object() {FileName, J10})
+        FileTable.Rows.Add(New Object() {FileName, targetFile})
         FileGrid.DataSource = FileTable
 
         ' Only the first row triggers sizing; the widths are then frozen by Adjust_dgColumnWidth.
@@ -165,25 +165,25 @@ SkipReg:
         If (openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             ' Indices continue after the rows already listed, so only an empty list gives the
             ' first new file index 0.
-            j0 = FileGrid.Rows.Count
+            newRowIndex = FileGrid.Rows.Count
             For Each CNowFileName In openFileDialog1.FileNames
-                Now_Start(CNowFileName, j0)
-                j0 = j0 + 1
+                Now_Start(CNowFileName, newRowIndex)
+                newRowIndex = newRowIndex + 1
             Next
         End If
     End Sub
 
     Public Sub AddFilesFromFolder()
         If folderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim d4 As DirectoryInfo = New DirectoryInfo(folderBrowserDialog1.SelectedPath)
-            j0 = FileGrid.Rows.Count
-            Dim F1 As System.IO.FileInfo
-            For Each F1 In d4.GetFiles("*.*")
-                Dim F9 As String = F1.Extension.ToLower()
-                If InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & F9 & "*") > 0 Then
-                    CNowFileName = F1.FullName
-                    Now_Start(CNowFileName, j0)
-                    j0 = j0 + 1
+            Dim folder As DirectoryInfo = New DirectoryInfo(folderBrowserDialog1.SelectedPath)
+            newRowIndex = FileGrid.Rows.Count
+            Dim foundFile As System.IO.FileInfo
+            For Each foundFile In folder.GetFiles("*.*")
+                Dim ext As String = foundFile.Extension.ToLower()
+                If InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & ext & "*") > 0 Then
+                    CNowFileName = foundFile.FullName
+                    Now_Start(CNowFileName, newRowIndex)
+                    newRowIndex = newRowIndex + 1
                 End If
             Next
         End If
@@ -500,7 +500,7 @@ SkipReg:
         Dim drgdstFiles() As String
         ' 将文件名转换成一个字符串数组
         drgdstFiles = e.Data.GetData(DataFormats.FileDrop)
-        j0 = FileGrid.RowCount
+        newRowIndex = FileGrid.RowCount
 
         Dim drgItem As String
         For Each drgItem In drgdstFiles
@@ -508,8 +508,8 @@ SkipReg:
 
             If (Not IsNothing(objFI)) AndAlso (InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & objFI.Extension.ToLower() & "*") > 0) Then
                 CNowFileName = objFI.FullName
-                Now_Start(CNowFileName, j0)
-                j0 = j0 + 1
+                Now_Start(CNowFileName, newRowIndex)
+                newRowIndex = newRowIndex + 1
             End If
 
         Next
@@ -530,7 +530,7 @@ SkipReg:
 
         ' 将文件名转换成一个字符串数组
         drgdstFiles = e.Data.GetData(DataFormats.FileDrop)
-        j0 = FileGrid.RowCount
+        newRowIndex = FileGrid.RowCount
 
         Dim drgItem As String
         For Each drgItem In drgdstFiles
@@ -538,8 +538,8 @@ SkipReg:
 
             If (Not IsNothing(objFI)) AndAlso (InStr("*.jpg*.jpeg*.gif*.tif*.bmp*.png*.jpg*", "*" & objFI.Extension.ToLower() & "*") > 0) Then
                 CNowFileName = objFI.FullName
-                Now_Start(CNowFileName, j0)
-                j0 = j0 + 1
+                Now_Start(CNowFileName, newRowIndex)
+                newRowIndex = newRowIndex + 1
             End If
 
         Next
@@ -571,8 +571,8 @@ SkipReg:
                 Next
                 CreatePDFDocument_DoA4(Filelist, FileGrid.Rows(0).Cells(1).Value)
 
-                Dim destfile5 As String = FileGrid.Rows(0).Cells(1).Value
-                AddWaterMark_Password(destfile5)
+                Dim destFile As String = FileGrid.Rows(0).Cells(1).Value
+                AddWaterMark_Password(destFile)
             ElseIf _outputModeOption = "Batch" Then
                 For j1 = 0 To FileGrid.RowCount - 1
                     ' Batch mode: a one-element list per row, each written to that row's own
@@ -580,8 +580,8 @@ SkipReg:
                     ReDim Filelist(0)
                     Filelist(0) = FileGrid.Rows(j1).Cells(0).Value
                     CreatePDFDocument_DoA4(Filelist, FileGrid.Rows(j1).Cells(1).Value)
-                    Dim destfile5 As String = FileGrid.Rows(j1).Cells(1).Value
-                    AddWaterMark_Password(destfile5)
+                    Dim destFile As String = FileGrid.Rows(j1).Cells(1).Value
+                    AddWaterMark_Password(destFile)
                 Next
             End If
             Me.Cursor = Cursors.Default
@@ -601,7 +601,7 @@ SkipReg:
         If Rres <> "Registered" Then WmText = "Product Not Registered"
         If AddWatermark = "Yes" Or (Rres <> "Registered") Then
             ' "@" marks a line break, e.g. "Draft@Copy" gives two lines.
-            Dim b1 As String() = WmText.Replace("@", vbCrLf).Split(vbCr)
+            Dim watermarkLines As String() = WmText.Replace("@", vbCrLf).Split(vbCr)
 
             ' These values are always passed, so AddWatermarkText's defaults of 48 and 0.3 never
             ' apply; a non-numeric field gives 0.
@@ -637,7 +637,7 @@ SkipReg:
             ' takes them the other way round. The result goes to a .BAK file, which then replaces
             ' the original; if this call throws, the original stays and the error reaches
             ' btnMakePDF.
-            AddWatermarkText(Output, Output & ".BAK", b1, AddPassword, OwnerPass, UserPass, iPass, bf, fsize1, fColor1, opacity1, rotation1)
+            AddWatermarkText(Output, Output & ".BAK", watermarkLines, AddPassword, OwnerPass, UserPass, iPass, bf, fsize1, fColor1, opacity1, rotation1)
             System.IO.File.Delete(Output)
             ' RenameFile needs only the new file name, not a path.
             My.Computer.FileSystem.RenameFile(Output & ".BAK", System.IO.Path.GetFileName(Output))
