@@ -80,8 +80,8 @@ Public Class Form1
             If Not IsNothing(pBuffer1) Then LastSaveFolder = pBuffer1.ToString()
             pBuffer1 = RegKey.GetValue("v")
             If Not IsNothing(pBuffer1) Then LastR = pBuffer1.ToString
-            ' A stored v that differs from RegisterForm.getMNum() is wiped here, so the check at
-            ' 69 only runs for a matching value.
+            ' A stored v that differs from RegisterForm.getMNum() is wiped here, so the check below
+            ' only runs for a matching value.
             If (LastR <> "") And (LastR <> RegisterForm.getMNum()) Then
                 Dim RegKey6 As RegistryKey = Registry.CurrentUser.CreateSubKey("SaveFolder")
                 RegKey6.SetValue("v", "")
